@@ -15,7 +15,7 @@ Public Class frmApplyLicense
     ''' Used both as the folder name under CommonApplicationData and as the ActiveLock SoftwareName,
     ''' so changing it moves the key store and changes the licensed product name together.
     ''' </summary>
-    Private Const LICENSE_ROOT As String = "AdvancedRunAs"
+    Friend Const LICENSE_ROOT As String = "AdvancedRunAs"
 
     Private Appdirectory As String = My.Application.Info.DirectoryPath
 
@@ -37,6 +37,27 @@ Public Class frmApplyLicense
         MsgBox("URL with the request code copied to clipboard. Paste it in the browser to open the license request form.", MsgBoxStyle.Information, "Ping Monitor - Server")
 
     End Sub
+
+    ''' <summary>
+    ''' A new licence instance with this program's settings, as the main window also starts with.
+    ''' </summary>
+    Friend Shared Function NewActiveLock() As IActiveLock
+        Dim activeLock As IActiveLock = New ActiveLock3_6NET.Globals().NewInstance
+        With activeLock
+            .SoftwareName = LICENSE_ROOT
+            .SoftwareVersion = "1.0"
+            .SoftwarePassword = "cool"
+            .LicenseKeyType = IActiveLock.ALLicenseKeyTypes.alsRSA
+            .TrialType = IActiveLock.ALTrialTypes.trialNone
+            .TrialHideType = IActiveLock.ALTrialHideTypes.trialSteganography
+            .TrialWarning = IActiveLock.ALTrialWarningTypes.trialWarningPersistent
+            .SoftwareCode = "RSA1024<RSAKeyValue><Modulus>7NQVb4c7rI5hiYiotHuzpjv8VwqimUnR8oaO7WexIw/D7546jkR8KvGLpBQfwqqYr2TskSe/cZUg9Mq7VSdwpqt0W/bSHmuEuIEVAz1rofTGnJK4EGqxj48BvStXZyyeDNye2V/VHSf9H5qvWiBU66l/zcq49wgnki9mxmsh+BE=</Modulus><Exponent>AQAB</Exponent></RSAKeyValue>"
+            .LockType = IActiveLock.ALLockTypes.lockWindows ' Defines how this software will be locked.
+            .KeyStoreType = IActiveLock.LicStoreType.alsFile
+            .LicenseFileType = IActiveLock.ALLicenseFileTypes.alsLicenseFileEncrypted
+        End With
+        Return activeLock
+    End Function
 
     ''' <summary>
     ''' Registers the pasted key, then rebuilds MyActiveLock and calls Acquire again so the main
@@ -68,21 +89,9 @@ Public Class frmApplyLicense
             MsgBox(Dec("386.457.46D.483.4F1.4FC.4E6.42B.4FC.483.4C5.4BA.160.391.507.441.441.457.4F1.4F1.462.507.4A4.1FA.160.39C.478.457.160.4D0.4E6.4C5.46D.4E6.42B.4AF.160.51D.483.4A4.4A4.160.457.528.483.4FC.160.4BA.4C5.51D.160.42B.4BA.44C.160.4E6.457.4F1.4FC.42B.4E6.4FC.160.51D.483.4FC.478.160.4BA.457.51D.160.4A4.483.441.457.4BA.4F1.457.160.499.457.533.1FA.160.370.4A4.457.42B.4F1.457.160.51D.42B.483.4FC.1FA"), vbInformation, "Ping Monitor - Server")
 
             ' Initialize the licensing parameters.
-            MyActiveLock = New ActiveLock3_6NET.Globals().NewInstance
+            MyActiveLock = NewActiveLock()
 
             With MyActiveLock
-                .SoftwareName = LICENSE_ROOT
-                .SoftwareVersion = "1.0"
-                .SoftwarePassword = "cool"
-                .LicenseKeyType = IActiveLock.ALLicenseKeyTypes.alsRSA
-                .TrialType = IActiveLock.ALTrialTypes.trialNone
-                .TrialHideType = IActiveLock.ALTrialHideTypes.trialSteganography
-                .TrialWarning = IActiveLock.ALTrialWarningTypes.trialWarningPersistent
-                .SoftwareCode = "RSA1024<RSAKeyValue><Modulus>7NQVb4c7rI5hiYiotHuzpjv8VwqimUnR8oaO7WexIw/D7546jkR8KvGLpBQfwqqYr2TskSe/cZUg9Mq7VSdwpqt0W/bSHmuEuIEVAz1rofTGnJK4EGqxj48BvStXZyyeDNye2V/VHSf9H5qvWiBU66l/zcq49wgnki9mxmsh+BE=</Modulus><Exponent>AQAB</Exponent></RSAKeyValue>"
-                .LockType = IActiveLock.ALLockTypes.lockWindows ' Defines how this software will be locked.
-                .KeyStoreType = IActiveLock.LicStoreType.alsFile
-                .LicenseFileType = IActiveLock.ALLicenseFileTypes.alsLicenseFileEncrypted
-
                 VerifyActiveLockNETdll()
 
                 .KeyStorePath = filePath
