@@ -12,7 +12,7 @@ Public Class frm_progress
         timer1.Start()
         pbar1.Minimum = 0
         pbar1.Maximum = taskCount
-        pbar1.Value = 0
+        pbar1.Value = 1
         lbl_details.Text = tasks(0)
     End Sub
 
