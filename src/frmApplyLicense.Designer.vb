@@ -25,12 +25,12 @@ Partial Class frmApplyLicense
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmApplyLicense))
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnRegister = New System.Windows.Forms.Button()
         Me.txtLibKeyIn = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.btn_Requestcode = New System.Windows.Forms.Button()
-        Me.Button3 = New System.Windows.Forms.Button()
+        Me.btnCopyRequestCode = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtReqCodeGen = New System.Windows.Forms.TextBox()
         Me.SuspendLayout()
@@ -52,14 +52,14 @@ Partial Class frmApplyLicense
         Me.Label4.Size = New System.Drawing.Size(454, 1)
         Me.Label4.TabIndex = 53
         '
-        'Button1
+        'btnRegister
         '
-        Me.Button1.Location = New System.Drawing.Point(388, 326)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(87, 27)
-        Me.Button1.TabIndex = 52
-        Me.Button1.Text = "Register"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnRegister.Location = New System.Drawing.Point(388, 326)
+        Me.btnRegister.Name = "btnRegister"
+        Me.btnRegister.Size = New System.Drawing.Size(87, 27)
+        Me.btnRegister.TabIndex = 52
+        Me.btnRegister.Text = "Register"
+        Me.btnRegister.UseVisualStyleBackColor = True
         '
         'txtLibKeyIn
         '
@@ -97,15 +97,15 @@ Partial Class frmApplyLicense
         Me.btn_Requestcode.Text = "Copy Request code URL"
         Me.btn_Requestcode.UseVisualStyleBackColor = True
         '
-        'Button3
+        'btnCopyRequestCode
         '
-        Me.Button3.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button3.Location = New System.Drawing.Point(11, 123)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(464, 45)
-        Me.Button3.TabIndex = 47
-        Me.Button3.Text = "Copy and send this request code to sales@vendor.example"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.btnCopyRequestCode.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnCopyRequestCode.Location = New System.Drawing.Point(11, 123)
+        Me.btnCopyRequestCode.Name = "btnCopyRequestCode"
+        Me.btnCopyRequestCode.Size = New System.Drawing.Size(464, 45)
+        Me.btnCopyRequestCode.TabIndex = 47
+        Me.btnCopyRequestCode.Text = "Copy and send this request code to sales@vendor.example"
+        Me.btnCopyRequestCode.UseVisualStyleBackColor = True
         '
         'Label1
         '
@@ -132,12 +132,12 @@ Partial Class frmApplyLicense
         Me.ClientSize = New System.Drawing.Size(481, 363)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnRegister)
         Me.Controls.Add(Me.txtLibKeyIn)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.btn_Requestcode)
-        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.btnCopyRequestCode)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.txtReqCodeGen)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -155,12 +155,12 @@ Partial Class frmApplyLicense
 
     Friend WithEvents Label5 As Label
     Friend WithEvents Label4 As Label
-    Friend WithEvents Button1 As Button
+    Friend WithEvents btnRegister As Button
     Friend WithEvents txtLibKeyIn As TextBox
     Friend WithEvents Label2 As Label
     Friend WithEvents Label3 As Label
     Friend WithEvents btn_Requestcode As Button
-    Friend WithEvents Button3 As Button
+    Friend WithEvents btnCopyRequestCode As Button
     Friend WithEvents Label1 As Label
     Friend WithEvents txtReqCodeGen As TextBox
 End Class

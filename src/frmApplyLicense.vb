@@ -63,7 +63,7 @@ Public Class frmApplyLicense
     ''' Registers the pasted key, then rebuilds MyActiveLock and calls Acquire again so the main
     ''' window title shows the new licence state.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnRegister_Click(sender As Object, e As EventArgs) Handles btnRegister.Click
         Dim sdata As String
         sdata = txtLibKeyIn.Text
         Cursor.Current = Cursors.WaitCursor
@@ -163,7 +163,7 @@ Public Class frmApplyLicense
     ''' <summary>
     ''' Copies only the bare request code, without the request URL.
     ''' </summary>
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+    Private Sub btnCopyRequestCode_Click(sender As Object, e As EventArgs) Handles btnCopyRequestCode.Click
         ' Get the request code from the textbox
         Dim request_code As String = txtReqCodeGen.Text
 

@@ -77,7 +77,7 @@ Public Class JobTests
         Start()
         Using dialog As New frmApplyLicense()
             dialog.Show()
-            Assert.Single(Messages(AddressOf dialog.Button3.PerformClick))
+            Assert.Single(Messages(AddressOf dialog.btnCopyRequestCode.PerformClick))
             Assert.Equal(dialog.txtReqCodeGen.Text, Clipboard.GetText())
         End Using
     End Sub
@@ -90,7 +90,7 @@ Public Class JobTests
         Using dialog As New frmApplyLicense()
             dialog.Show()
             dialog.txtLibKeyIn.Text = "not a serial key"
-            Dim texts As List(Of String) = Messages(AddressOf dialog.Button1.PerformClick)
+            Dim texts As List(Of String) = Messages(AddressOf dialog.btnRegister.PerformClick)
             Assert.Contains("License invalid", Assert.Single(texts))
         End Using
         Assert.EndsWith(Evaluation, main.Text)
