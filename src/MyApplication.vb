@@ -1,5 +1,5 @@
 Namespace My
-    ' The start: My.Application runs with Form1 as the main window.
+    ' My.Application runs with Form1 as the main window.
     Partial Friend Class MyApplication
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.GarriRa.Form1

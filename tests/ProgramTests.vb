@@ -1,10 +1,10 @@
 Imports System.Reflection
 
 ''' <summary>
-''' One test a job, through the program's own forms as it joins them, then the rules they rest on.
+''' Each thing a user does, through the program's own forms as it joins them, then the rules they rest on.
 ''' Message boxes and dialogs are modal: a timer looks at the open forms and closes them.
 ''' </summary>
-Public Class JobTests
+Public Class ProgramTests
     Private Const Evaluation As String = "[ Evauation ]"
 
     ' Starts the main window afresh, as the program's start does, from unset licence globals.
