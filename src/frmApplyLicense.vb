@@ -20,7 +20,7 @@ Public Class frmApplyLicense
     Private Appdirectory As String = My.Application.Info.DirectoryPath
 
     Private Sub frmApplyLicense_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Text = My.Application.Info.ProductName & " " & String.Format("( {0}", My.Application.Info.Version.ToString()) & " )"
+        Me.Text = My.Application.Info.ProductName & " " & String.Format("( {0}", My.Application.Info.Version) & " )"
         txtReqCodeGen.Text = MyActiveLock.InstallationCode
     End Sub
 
